@@ -1345,7 +1345,7 @@ Public Class MDIparent
         sr.Close()
         sr.Dispose()
 
-        ' Lines are split on CRLF, which StreamWriter.WriteLine writes by default on Windows. A
+        ' Lines are split on CRLF, which the writers of this file set as NewLine. A
         ' file with fewer than nine lines makes the index for the later regions out of range.
         strArray = Split(strFileContent, Chr(13) & Chr(10), -1, CompareMethod.Binary)
 
@@ -1442,6 +1442,7 @@ Public Class MDIparent
             sr.Close()
         Else
             outputWriter = New StreamWriter(prefsFile)
+            outputWriter.NewLine = vbCrLf
             outputWriter.WriteLine(frmPre.strAfricaWA)
             frmPre.txtAfricaWA.Text = frmPre.strAfricaWA
             outputWriter.WriteLine(frmPre.strAsiaWA)

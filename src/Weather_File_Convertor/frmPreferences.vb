@@ -55,7 +55,7 @@ Public Class frmPreferences
             objStreamReader.Close()
             objStreamReader.Dispose()
 
-            ' Lines are split only on CRLF, the same line ending that WriteLine writes on Windows.
+            ' Lines are split only on CRLF, the line ending that the writers of this file set.
             ' A file saved with bare LF comes back as one element, so the region index below would
             ' not find its line.
             arrPreferencesTextContents = Split(strPreferencesTextContents, Chr(13) & Chr(10))
@@ -67,6 +67,7 @@ Public Class frmPreferences
             File.Delete(strPreferencesFile)
 
             Dim objStreamWriter As StreamWriter = File.CreateText(strPreferencesFile)
+            objStreamWriter.NewLine = vbCrLf
             ' Stops at Length - 2 because the last element after the split is the empty text
             ' following the final line break. For example, nine lines each ending in CRLF split
             ' into ten elements, indices 0 to 9, and only 0 to 8 are written back. This assumes
@@ -101,6 +102,7 @@ Public Class frmPreferences
             File.Delete(strPreferencesFile)
 
             Dim objStreamWriter As StreamWriter = File.CreateText(strPreferencesFile)
+            objStreamWriter.NewLine = vbCrLf
             For i As Integer = 0 To arrPreferencesTextContents.Length - 2
                 objStreamWriter.WriteLine(arrPreferencesTextContents(i))
             Next
@@ -130,6 +132,7 @@ Public Class frmPreferences
             File.Delete(strPreferencesFile)
 
             Dim objStreamWriter As StreamWriter = File.CreateText(strPreferencesFile)
+            objStreamWriter.NewLine = vbCrLf
             For i As Integer = 0 To arrPreferencesTextContents.Length - 2
                 objStreamWriter.WriteLine(arrPreferencesTextContents(i))
             Next
@@ -159,6 +162,7 @@ Public Class frmPreferences
             File.Delete(strPreferencesFile)
 
             Dim objStreamWriter As StreamWriter = File.CreateText(strPreferencesFile)
+            objStreamWriter.NewLine = vbCrLf
             For i As Integer = 0 To arrPreferencesTextContents.Length - 2
                 objStreamWriter.WriteLine(arrPreferencesTextContents(i))
             Next
@@ -188,6 +192,7 @@ Public Class frmPreferences
             File.Delete(strPreferencesFile)
 
             Dim objStreamWriter As StreamWriter = File.CreateText(strPreferencesFile)
+            objStreamWriter.NewLine = vbCrLf
             For i As Integer = 0 To arrPreferencesTextContents.Length - 2
                 objStreamWriter.WriteLine(arrPreferencesTextContents(i))
             Next
@@ -217,6 +222,7 @@ Public Class frmPreferences
             File.Delete(strPreferencesFile)
 
             Dim objStreamWriter As StreamWriter = File.CreateText(strPreferencesFile)
+            objStreamWriter.NewLine = vbCrLf
             For i As Integer = 0 To arrPreferencesTextContents.Length - 2
                 objStreamWriter.WriteLine(arrPreferencesTextContents(i))
             Next
@@ -246,6 +252,7 @@ Public Class frmPreferences
             File.Delete(strPreferencesFile)
 
             Dim objStreamWriter As StreamWriter = File.CreateText(strPreferencesFile)
+            objStreamWriter.NewLine = vbCrLf
             For i As Integer = 0 To arrPreferencesTextContents.Length - 2
                 objStreamWriter.WriteLine(arrPreferencesTextContents(i))
             Next
@@ -275,6 +282,7 @@ Public Class frmPreferences
             File.Delete(strPreferencesFile)
 
             Dim objStreamWriter As StreamWriter = File.CreateText(strPreferencesFile)
+            objStreamWriter.NewLine = vbCrLf
             For i As Integer = 0 To arrPreferencesTextContents.Length - 2
                 objStreamWriter.WriteLine(arrPreferencesTextContents(i))
             Next
@@ -304,6 +312,7 @@ Public Class frmPreferences
             File.Delete(strPreferencesFile)
 
             Dim objStreamWriter As StreamWriter = File.CreateText(strPreferencesFile)
+            objStreamWriter.NewLine = vbCrLf
             For i As Integer = 0 To arrPreferencesTextContents.Length - 2
                 objStreamWriter.WriteLine(arrPreferencesTextContents(i))
             Next
