@@ -9,6 +9,7 @@ Public Class ToolsMenuTests
     Private ReadOnly prefsFile As String = Path.Combine(Application.UserAppDataPath, "Preferences.txt")
     Private ReadOnly site As WeatherSite
     Private ReadOnly main As New MDIparent
+    Private ReadOnly downloaded As New List(Of String)
 
     Public Sub New(ByVal site As WeatherSite)
         Me.site = site
@@ -18,6 +19,7 @@ Public Class ToolsMenuTests
 
     Public Sub Dispose() Implements IDisposable.Dispose
         main.Dispose()
+        downloaded.ForEach(AddressOf File.Delete)
     End Sub
 
     Private Function OpenPreferences() As frmPreferences
@@ -28,6 +30,7 @@ Public Class ToolsMenuTests
     Private Function ProgramFile(ByVal name As String) As String
         Dim saved As String = Path.Combine(Application.StartupPath, name)
         File.Delete(saved)
+        downloaded.Add(saved)
         Return saved
     End Function
 
