@@ -53,6 +53,26 @@ Public Class FileMenuTests
     End Sub
 
     <Fact>
+    Sub ConversionTakesAnUppercaseEndingAndStopsAtABlankLine()
+        Dim epw As String = Path.Combine(folder, "CITY.EPW")
+        File.WriteAllLines(epw, EpwHeader.Concat({EpwHour(2, 1, 1, 1), "", EpwHour(2, 1, 2, 2)}))
+
+        Assert.Equal(0, Open(epw, "OK"))
+
+        Assert.Equal({"010,10.1,2.1,,71,3.1,201,131,151,141,0.3"}, File.ReadAllLines(Path.Combine(folder, "CITY.met")))
+    End Sub
+
+    <Fact>
+    Sub AnEpwThatCannotBeConvertedIsShownWithoutAMetWindow()
+        Dim epw As String = Path.Combine(folder, "short.epw")
+        File.WriteAllLines(epw, EpwHeader.Concat({"1999,2,1,1,60,A,10.1"}))
+
+        Assert.Equal(0, Open(epw, "OK"))
+
+        Assert.Equal({"short.epw"}, Array.ConvertAll(main.MdiChildren, Function(f) f.Text))
+    End Sub
+
+    <Fact>
     Sub OpenMetShowsItsTextInAChildWindow()
         Dim met As String = Path.Combine(folder, "site.met")
         File.WriteAllText(met, "010,1,2,,3,4,5,6,7,8,0.9" & vbLf)
