@@ -21,11 +21,11 @@ Public Class FileMenuTests
     End Sub
 
     ''' <summary>An epw data line whose fields carry n, so each converted column can be told apart.</summary>
-    Friend Shared Function EpwHour(ByVal month As Integer, ByVal day As Integer, ByVal hour As Integer, ByVal n As Integer) As String
+    Private Shared Function EpwHour(ByVal month As Integer, ByVal day As Integer, ByVal hour As Integer, ByVal n As Integer) As String
         Return String.Format("1999,{0},{1},{2},60,A,10.{3},2.{3},7{3},101000,0,0,300,13{3},14{3},15{3},0,0,0,0,20{3},3.{3},{4},0,20,77777,9,999999999,0,0,0,88,0,0,0", month, day, hour, n, n + 2)
     End Function
 
-    Friend Shared ReadOnly EpwHeader As String() = {"LOCATION,Test,-,-,test,000000,1.0,2.0,0.0,10.0", "DESIGN CONDITIONS,0", "TYPICAL/EXTREME PERIODS,0", "GROUND TEMPERATURES,0", "HOLIDAYS/DAYLIGHT SAVINGS,No,0,0,0", "COMMENTS 1,", "COMMENTS 2,", "DATA PERIODS,1,1,Data,Sunday, 1/31,2/ 1"}
+    Private Shared ReadOnly EpwHeader As String() = {"LOCATION,Test,-,-,test,000000,1.0,2.0,0.0,10.0", "DESIGN CONDITIONS,0", "TYPICAL/EXTREME PERIODS,0", "GROUND TEMPERATURES,0", "HOLIDAYS/DAYLIGHT SAVINGS,No,0,0,0", "COMMENTS 1,", "COMMENTS 2,", "DATA PERIODS,1,1,Data,Sunday, 1/31,2/ 1"}
 
     Private Function Open(ByVal ParamArray answers() As String) As Integer
         Return DialogAnswers.Run(AddressOf main.OpenToolStripMenuItem.PerformClick, answers)
@@ -38,9 +38,7 @@ Public Class FileMenuTests
     <Fact>
     Sub OpenEpwShowsItAndWritesTheConvertedMetBesideIt()
         Dim epw As String = Path.Combine(folder, "city.epw")
-        Dim lines As New List(Of String)(EpwHeader)
-        lines.AddRange({EpwHour(1, 31, 23, 1), EpwHour(1, 31, 24, 2), EpwHour(2, 1, 1, 3), EpwHour(2, 1, 2, 4)})
-        File.WriteAllLines(epw, lines)
+        File.WriteAllLines(epw, EpwHeader.Concat({EpwHour(1, 31, 23, 1), EpwHour(1, 31, 24, 2), EpwHour(2, 1, 1, 3), EpwHour(2, 1, 2, 4)}))
 
         Assert.Equal(0, Open(epw, "OK"))
 
@@ -49,7 +47,7 @@ Public Class FileMenuTests
                       "010,10.3,2.3,,73,3.3,203,133,153,143,0.5",
                       "110,10.4,2.4,,74,3.4,204,134,154,144,0.6"}, File.ReadAllLines(Path.Combine(folder, "city.met")))
         Assert.Equal({"city.epw", Path.Combine(folder, "city.met")}, Array.ConvertAll(main.MdiChildren, Function(f) f.Text))
-        Assert.Equal(File.ReadAllText(epw), main.MdiChildren(0).Controls(0).Text.Replace(vbLf, Environment.NewLine))
+        Assert.Equal(File.ReadAllText(epw), main.MdiChildren(0).Controls(0).Text)
     End Sub
 
     <Fact>
