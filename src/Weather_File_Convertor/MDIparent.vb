@@ -61,9 +61,14 @@ Public Class MDIparent
     ''' <summary>
     ''' Handles DoneExtracting. It shows the returned status in the download form's status bar,
     ''' restores its cursor and re-enables the Download menu.
+    ''' DoneExtracting is raised on the worker thread, so it re-calls itself on the UI thread.
     ''' </summary>
     Private Sub Done(ByVal sender As Object, ByVal e As MDIparent.DoneExtractLinksArgs)
 
+        If Me.InvokeRequired Then
+            Me.Invoke(New MethodInvoker(Sub() Done(sender, e)))
+            Return
+        End If
         downloadForm.tsslFrmDownload.Text = e.Total
         downloadForm.Cursor = Cursors.Default
         DownloadToolStripMenuItem.Enabled = True
@@ -751,11 +756,11 @@ Public Class MDIparent
         extractThread.Name = "Thread " & threadCount.ToString
         ' A background thread does not keep the process alive once the main window closes.
         extractThread.IsBackground = True
-        extractThread.Start()
 
         AddHandler ext.DoneExtracting, AddressOf Done
 
         downloadForm.Show()
+        extractThread.Start()
     End Sub
 
 
@@ -780,11 +785,11 @@ Public Class MDIparent
         threadCount += 1
         extractThread.Name = "Thread " & threadCount.ToString
         extractThread.IsBackground = True
-        extractThread.Start()
 
         AddHandler ext2.DoneExtracting, AddressOf Done
 
         downloadForm.Show()
+        extractThread.Start()
 
     End Sub
 
@@ -808,11 +813,11 @@ Public Class MDIparent
         threadCount += 1
         extractThread.Name = "Thread " & threadCount.ToString
         extractThread.IsBackground = True
-        extractThread.Start()
 
         AddHandler ext3.DoneExtracting, AddressOf Done
 
         downloadForm.Show()
+        extractThread.Start()
 
     End Sub
 
@@ -1019,15 +1024,19 @@ Public Class MDIparent
             totNumbLinks = links.Count
 
 
+            Me.Invoke(New MethodInvoker(Sub()
             downloadForm.tspbFrmDownload.Maximum = totNumbLinks
             downloadForm.tspbFrmDownload.Minimum = 0
             downloadForm.tspbFrmDownload.Step = (1 / (totNumbLinks + 1) * 100)
+                                        End Sub))
 
 
             For Each match In links
 
+                Me.Invoke(New MethodInvoker(Sub()
                 downloadForm.tsslFrmDownload.Text = FormatPercent((totNumbLinks + 1) / match.Index * 100)
                 downloadForm.tspbFrmDownload.PerformStep()
+                                            End Sub))
 
                 Dim RawLink As String = match.Groups(1).Value
 
@@ -1160,11 +1169,11 @@ Public Class MDIparent
         threadCount += 1
         extractThread.Name = "Thread " & threadCount.ToString
         extractThread.IsBackground = True
-        extractThread.Start()
 
         AddHandler ext2.DoneExtracting, AddressOf Done
 
         downloadForm.Show()
+        extractThread.Start()
     End Sub
 
     Private Sub CaliforniaClimateZonesToolStripMenuItem_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CaliforniaClimateZonesToolStripMenuItem.Click
@@ -1188,10 +1197,10 @@ Public Class MDIparent
         threadCount += 1
         extractThread.Name = "Thread " & threadCount.ToString
         extractThread.IsBackground = True
-        extractThread.Start()
 
         AddHandler ext3.DoneExtracting, AddressOf Done
         downloadForm.Show()
+        extractThread.Start()
     End Sub
 
     Private Sub CentralAmericaToolStripMenuItem_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CentralAmericaToolStripMenuItem.Click
@@ -1214,10 +1223,10 @@ Public Class MDIparent
         threadCount += 1
         extractThread.Name = "Thread " & threadCount.ToString
         extractThread.IsBackground = True
-        extractThread.Start()
 
         AddHandler ext4.DoneExtracting, AddressOf Done
         downloadForm.Show()
+        extractThread.Start()
     End Sub
 
     Private Sub SouthwestPacificToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SouthwestPacificToolStripMenuItem.Click
@@ -1241,11 +1250,11 @@ Public Class MDIparent
         threadCount += 1
         extractThread.Name = "Thread " & threadCount.ToString
         extractThread.IsBackground = True
-        extractThread.Start()
 
         AddHandler ext5.DoneExtracting, AddressOf Done
 
         downloadForm.Show()
+        extractThread.Start()
     End Sub
 
     Private Sub USAToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles USAToolStripMenuItem.Click
@@ -1270,10 +1279,10 @@ Public Class MDIparent
         threadCount += 1
         extractThread.Name = "Thread " & threadCount.ToString
         extractThread.IsBackground = True
-        extractThread.Start()
         AddHandler ext6.DoneExtracting, AddressOf Done
 
         downloadForm.Show()
+        extractThread.Start()
     End Sub
 
     Private Sub CanadaToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CanadaToolStripMenuItem.Click
@@ -1299,9 +1308,9 @@ Public Class MDIparent
         threadCount += 1
         extractThread.Name = "Thread " & threadCount.ToString
         extractThread.IsBackground = True
-        extractThread.Start()
         AddHandler ext7.DoneExtracting, AddressOf Done
         downloadForm.Show()
+        extractThread.Start()
 
     End Sub
 
