@@ -17,13 +17,18 @@ Friend Class DialogAnswers
     End Sub
 
     ''' <summary>
-    ''' Runs the job while answering its dialogs. Returns how many answers went unused plus how many
-    ''' boxes came unasked, so 0 when the job opened just the dialogs expected.
+    ''' Runs the job while answering its dialogs. It pumps messages until each answer is used or 10 s
+    ''' pass, since under Mono a job's posted work, such as a form's Shown event, may come after it
+    ''' returns. Returns how many answers went unused plus how many boxes came unasked, so 0 when
+    ''' the job opened just the dialogs expected.
     ''' </summary>
     Public Shared Function Run(ByVal job As Action, ByVal ParamArray answers() As String) As Integer
         Using dialogs As New DialogAnswers(answers)
             job()
-            Application.DoEvents()
+            Dim deadline As Date = Now.AddSeconds(10)
+            Do
+                Application.DoEvents()
+            Loop While dialogs.pending.Count > 0 And Now < deadline
             Return dialogs.pending.Count + dialogs.unexpected
         End Using
     End Function
