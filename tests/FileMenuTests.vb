@@ -79,6 +79,7 @@ Public Class FileMenuTests
 
         Assert.Equal("site.met", main.ActiveMdiChild.Text)
         Assert.Equal("010,1,2,,3,4,5,6,7,8,0.9" & vbLf, ActiveText().Text)
+        Assert.True(ActiveText().ContainsFocus)
     End Sub
 
     <Fact>

@@ -131,8 +131,8 @@ Public Class MDIparent
                 ' The title holds only the file name. Save writes to this title as a path, and the
                 ' Grid and Convert buttons choose the format from its extension.
                 frm.Text = Path.GetFileName(FileNameAndPaths)
-                frm.Show()
                 frm.MdiParent = Me
+                frm.Show()
 
 
 
