@@ -485,6 +485,9 @@ Public Class MDIparent
     Private Sub GridToolStripButton1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GridToolStripButton1.Click
         Dim frm As Form
         frm = Me.ActiveMdiChild
+        If frm Is Nothing Then
+            Exit Sub
+        End If
         Dim dg As New DataGridView
 
         Dim bs As New BindingSource
@@ -652,8 +655,8 @@ Public Class MDIparent
                     lineString = rtb.Lines(i)
 
                     lineArray = Split(lineString, ",", , CompareMethod.Binary)
+                    TimeColumn.Rows.Add(TimeColumn.NewRow)
                     For j = 0 To lineArray.Length - 4
-                        TimeColumn.Rows.Add(TimeColumn.NewRow)
                         Dim newString As String = lineArray(j)
                         TimeColumn.Rows(i - 8)(j) = newString
                     Next
@@ -667,8 +670,8 @@ Public Class MDIparent
 
                     lineArray = Split(lineString, ",", , CompareMethod.Binary)
 
+                    TimeColumn.Rows.Add(TimeColumn.NewRow)
                     For j = 0 To lineArray.Length - 1
-                        TimeColumn.Rows.Add(TimeColumn.NewRow)
                         Dim newString As String = lineArray(j)
                         TimeColumn.Rows(i)(j) = newString
                     Next
