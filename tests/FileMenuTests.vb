@@ -16,7 +16,6 @@ Public Class FileMenuTests
 
     Public Sub Dispose() Implements IDisposable.Dispose
         main.Dispose()
-        Environment.CurrentDirectory = Path.GetTempPath()
         Directory.Delete(folder, True)
     End Sub
 
@@ -46,7 +45,7 @@ Public Class FileMenuTests
                       "2331-1,10.2,2.2,,72,3.2,202,132,152,142,0.4",
                       "010,10.3,2.3,,73,3.3,203,133,153,143,0.5",
                       "110,10.4,2.4,,74,3.4,204,134,154,144,0.6"}, File.ReadAllLines(Path.Combine(folder, "city.met")))
-        Assert.Equal({"city.epw", Path.Combine(folder, "city.met")}, Array.ConvertAll(main.MdiChildren, Function(f) f.Text))
+        Assert.Equal({epw, Path.Combine(folder, "city.met")}, Array.ConvertAll(main.MdiChildren, Function(f) f.Text))
         Assert.Equal(File.ReadAllText(epw), main.MdiChildren(0).Controls(0).Text)
     End Sub
 
@@ -67,7 +66,7 @@ Public Class FileMenuTests
 
         Assert.Equal(0, Open(epw, "OK"))
 
-        Assert.Equal({"short.epw"}, Array.ConvertAll(main.MdiChildren, Function(f) f.Text))
+        Assert.Equal({epw}, Array.ConvertAll(main.MdiChildren, Function(f) f.Text))
     End Sub
 
     <Fact>
@@ -77,7 +76,7 @@ Public Class FileMenuTests
 
         Assert.Equal(0, Open(met))
 
-        Assert.Equal("site.met", main.ActiveMdiChild.Text)
+        Assert.Equal(met, main.ActiveMdiChild.Text)
         Assert.Equal("010,1,2,,3,4,5,6,7,8,0.9" & vbLf, ActiveText().Text)
         Assert.True(ActiveText().ContainsFocus)
     End Sub
@@ -86,7 +85,6 @@ Public Class FileMenuTests
     Sub SaveSaveAsAndCloseWorkOnTheActiveChild()
         Dim met As String = Path.Combine(folder, "site.met")
         File.WriteAllText(met, "old")
-        Environment.CurrentDirectory = folder
         Open(met)
         ActiveText().Text = "new text"
 

@@ -117,7 +117,6 @@ Public Class MDIparent
                 Dim frm As New System.Windows.Forms.Form
                 frm.Controls.Add(txt)
                 FileNameAndPaths = ofdWC.FileName
-                ' Kept for My_BgWorker_DoWork, which re-reads the input from this path.
                 infilename = FileNameAndPaths
 
                 Dim inputReader As StreamReader = New StreamReader(FileNameAndPaths)
@@ -128,9 +127,10 @@ Public Class MDIparent
                 inputReader.Close()
                 inputReader.Dispose()
 
-                ' The title holds only the file name. Save writes to this title as a path, and the
-                ' Grid and Convert buttons choose the format from its extension.
-                frm.Text = Path.GetFileName(FileNameAndPaths)
+                ' The title holds the full path. Save writes to this title as a path, the Grid and
+                ' Convert buttons choose the format from its extension, and Convert reads its input
+                ' from it.
+                frm.Text = FileNameAndPaths
                 frm.MdiParent = Me
                 frm.Show()
 
@@ -856,9 +856,9 @@ Public Class MDIparent
         MsgBox("Converting " & Str(lineCount - 8) & "lines of data")
 
         Dim timeCount As Integer = -1
-        ' The data is re-read from infilename on disk, not from the window text, so unsaved edits
-        ' in the window are not converted. The window only supplies the line count.
-        Dim inputReader As StreamReader = New StreamReader(infilename)
+        ' The data is re-read from the window's file on disk, not from the window text, so unsaved
+        ' edits in the window are not converted. The window only supplies the path and line count.
+        Dim inputReader As StreamReader = New StreamReader(frm.Text)
         Dim inputString As String
 
 
