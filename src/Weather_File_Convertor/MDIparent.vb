@@ -837,6 +837,7 @@ Public Class MDIparent
 
         frm = Me.ActiveMdiChild
         If frm Is Nothing Then
+            e.Cancel = True
             Exit Sub
         End If
 
@@ -957,11 +958,19 @@ Public Class MDIparent
     End Sub
 
     ''' <summary>
-    ''' This runs on the UI thread after DoWork finishes. It shows temp1.met in a new child window
-    ''' titled with its full path, then re-enables the Convert button.
+    ''' This runs on the UI thread after DoWork finishes. It re-enables the Convert button, then shows
+    ''' the worker's error, or nothing if the worker stopped early, or else temp1.met in a new child
+    ''' window titled with its full path.
     ''' </summary>
     Private Sub My_BgWorker_RunWorkerCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles My_BgWorker.RunWorkerCompleted
 
+        ConvertToolStripButton2.Enabled = True
+        If e.Error IsNot Nothing Then
+            MsgBox(e.Error.Message, , "ex")
+            Exit Sub
+        ElseIf e.Cancelled Then
+            Exit Sub
+        End If
 
         Dim txt As New System.Windows.Forms.RichTextBox
 
@@ -989,7 +998,6 @@ Public Class MDIparent
         frm.MdiParent = Me
         frm.Show()
 
-        ConvertToolStripButton2.Enabled = True
         MsgBox("Converted " & Str(txt.Lines.Length - 8) & "lines of data")
 
     End Sub
