@@ -54,6 +54,11 @@ Public Class ToolsMenuTests
         Assert.Equal("http://asia.test/", OpenPreferences().txtAsiaWA.Text)
     End Sub
 
+    <Fact>
+    Sub ARegionChosenBeforePreferencesReadsTheDefaultAddress()
+        Assert.Equal(New frmPreferences().strCanadaWA, main.FindURL("Canada"))
+    End Sub
+
     <Theory>
     <InlineData("../x.epw", "http://site.test/a/x.epw")>
     <InlineData("c.zip", "http://site.test/a/b/c.zip")>

@@ -1350,14 +1350,19 @@ Public Class MDIparent
     ''' Reads the preferences file on every call and returns the line for Region by fixed position:
     ''' 0 Africa, 1 Asia, 2 SouthAmerica, 3 USA, 4 CaliforniaClimateZones, 5 Canada, 6
     ''' CentralAmerica, 7 SouthwestPacific, 8 Europe. This order must match the ReadLine and
-    ''' WriteLine order in PreferencesToolStripMenuItem_Click. The file is created only by that
-    ''' handler, and File.OpenText throws if it does not exist yet.
+    ''' WriteLine order in PreferencesToolStripMenuItem_Click. A missing file is first written with
+    ''' frmPreferences' default addresses, as that handler does.
     ''' </summary>
     Function FindURL(ByVal Region As String) As String
 
         Dim strFileContent As String
         Dim strLine_Africa, strLine_Asia, strLine_California, strLine_Canada, strLine_CentralAmerica, strLine_Europe, strLine_SouthAmerica, strLine_SouthwestPacific, strLine_USA As String
         Dim strArray() As String
+        If Not File.Exists(strPreferencesFile) Then
+            Dim frmPre As frmPreferences = New frmPreferences
+            File.WriteAllText(strPreferencesFile, String.Join(vbCrLf, {frmPre.strAfricaWA, frmPre.strAsiaWA, frmPre.strSouthAmericaWA, frmPre.strUSAWA, frmPre.strCaliforniaClimateZonesWA, frmPre.strCanadaWA, frmPre.strCentralAmericaWA, frmPre.strSouthwestPacificWA, frmPre.strEuropeWA}) & vbCrLf)
+            frmPre.Dispose()
+        End If
         Dim sr As StreamReader = File.OpenText(strPreferencesFile)
 
 
