@@ -28,6 +28,8 @@ Public Class MDIparent
     Dim infilename As String
     Dim threadCount As Integer
     Dim appDir As String
+    ' The pages that ExtractLinks has fetched in this crawl; Done empties it.
+    Dim crawledPages As New List(Of String)
 
     ''' <summary>
     ''' Event data for DoneExtracting: the worker thread name, plus the string returned by
@@ -60,7 +62,7 @@ Public Class MDIparent
     End Class
     ''' <summary>
     ''' Handles DoneExtracting. It shows the returned status in the download form's status bar,
-    ''' restores its cursor and re-enables the Download menu.
+    ''' restores its cursor, forgets the crawled pages and re-enables the Download menu.
     ''' DoneExtracting is raised on the worker thread, so it re-calls itself on the UI thread.
     ''' </summary>
     Private Sub Done(ByVal sender As Object, ByVal e As MDIparent.DoneExtractLinksArgs)
@@ -71,6 +73,7 @@ Public Class MDIparent
         End If
         downloadForm.tsslFrmDownload.Text = e.Total
         downloadForm.Cursor = Cursors.Default
+        crawledPages.Clear()
         DownloadToolStripMenuItem.Enabled = True
 
     End Sub
@@ -1005,7 +1008,8 @@ Public Class MDIparent
     ''' <summary>
     ''' Downloads the page at the given address and lists every relative link ending in .epw or
     ''' .zip. Other relative links are fetched and searched the same way, by recursion on the same
-    ''' thread. Returns "Done", which reaches Done through DoneExtractLinksArgs.Total.
+    ''' thread, each page once a crawl. Returns "Done", which reaches Done through
+    ''' DoneExtractLinksArgs.Total.
     ''' </summary>
     Public Function ExtractLinks(ByVal iterations As String) As String
 
@@ -1013,6 +1017,7 @@ Public Class MDIparent
         Dim t As Thread = Thread.CurrentThread
         Dim client As New WebClient()
         Dim content As String = ""
+        crawledPages.Add(iterations)
         Try
             ' If the download fails, content stays empty, the regex finds nothing, and the
             ' function still returns "Done".
@@ -1093,7 +1098,7 @@ Public Class MDIparent
                                 ' name and address.
                                 downloadForm.clbDownloadFiles.Items.Add(match.Groups(2).Value)
                             End If
-                        Else
+                        ElseIf Not crawledPages.Contains(link) Then
                             ExtractLinks(link)
 
                         End If
