@@ -1035,6 +1035,7 @@ Public Class MDIparent
             ' picked up. Group 1 is the href and group 2 is the anchor's inner text.
             links = System.Text.RegularExpressions.Regex.Matches(content, "<a.*?href='(.*?)'.*?>(.*?)</a>")
             Dim totNumbLinks As Integer
+            Dim linkNumber As Integer
 
             System.Windows.Forms.Control.CheckForIllegalCrossThreadCalls = False
             totNumbLinks = links.Count
@@ -1048,9 +1049,10 @@ Public Class MDIparent
 
 
             For Each match In links
+                linkNumber += 1
 
                 Me.Invoke(New MethodInvoker(Sub()
-                downloadForm.tsslFrmDownload.Text = FormatPercent((totNumbLinks + 1) / match.Index * 100)
+                downloadForm.tsslFrmDownload.Text = FormatPercent(linkNumber / totNumbLinks)
                 downloadForm.tspbFrmDownload.PerformStep()
                                             End Sub))
 
