@@ -735,7 +735,6 @@ Public Class MDIparent
     ''' </summary>
     Private Sub AfricaToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AfricaToolStripMenuItem.Click
 
-        downloadForm.Cursor = Cursors.WaitCursor
         ' The Download menu stays disabled until Done re-enables it.
         DownloadToolStripMenuItem.Enabled = False
 
@@ -744,6 +743,7 @@ Public Class MDIparent
         ' then refers to the newest form, which ExtractLinks and Done update.
         downloadForm = New frmDownload
         downloadForm.MdiParent = Me
+        downloadForm.Cursor = Cursors.WaitCursor
 
         Dim URL As String = FindURL("Africa")
         Try
@@ -772,12 +772,12 @@ Public Class MDIparent
 
     Private Sub EuropeToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles EuropeToolStripMenuItem.Click
 
-        downloadForm.Cursor = Cursors.WaitCursor
         DownloadToolStripMenuItem.Enabled = False
 
 
         downloadForm = New frmDownload
         downloadForm.MdiParent = Me
+        downloadForm.Cursor = Cursors.WaitCursor
 
         Dim URL As String = FindURL("Europe")
         Try
@@ -801,12 +801,12 @@ Public Class MDIparent
 
     Private Sub SouthAmericaToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SouthAmericaToolStripMenuItem.Click
 
-        downloadForm.Cursor = Cursors.WaitCursor
         DownloadToolStripMenuItem.Enabled = False
 
 
         downloadForm = New frmDownload
         downloadForm.MdiParent = Me
+        downloadForm.Cursor = Cursors.WaitCursor
 
         Dim URL As String = FindURL("SouthAmerica")
         Try
@@ -1168,12 +1168,12 @@ Public Class MDIparent
     End Sub
 
     Private Sub AsiaToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AsiaToolStripMenuItem.Click
-        downloadForm.Cursor = Cursors.WaitCursor
         DownloadToolStripMenuItem.Enabled = False
 
 
         downloadForm = New frmDownload
         downloadForm.MdiParent = Me
+        downloadForm.Cursor = Cursors.WaitCursor
 
         Dim URL As String = FindURL("Asia")
         Try
@@ -1196,12 +1196,12 @@ Public Class MDIparent
 
     Private Sub CaliforniaClimateZonesToolStripMenuItem_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CaliforniaClimateZonesToolStripMenuItem.Click
 
-        downloadForm.Cursor = Cursors.WaitCursor
         DownloadToolStripMenuItem.Enabled = False
 
 
         downloadForm = New frmDownload
         downloadForm.MdiParent = Me
+        downloadForm.Cursor = Cursors.WaitCursor
 
         Dim URL As String = FindURL("CaliforniaClimateZones")
         Try
@@ -1223,12 +1223,12 @@ Public Class MDIparent
 
     Private Sub CentralAmericaToolStripMenuItem_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CentralAmericaToolStripMenuItem.Click
 
-        downloadForm.Cursor = Cursors.WaitCursor
         DownloadToolStripMenuItem.Enabled = False
 
 
         downloadForm = New frmDownload
         downloadForm.MdiParent = Me
+        downloadForm.Cursor = Cursors.WaitCursor
 
         Dim URL As String = FindURL("CentralAmerica")
         Try
@@ -1249,12 +1249,12 @@ Public Class MDIparent
 
     Private Sub SouthwestPacificToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SouthwestPacificToolStripMenuItem.Click
 
-        downloadForm.Cursor = Cursors.WaitCursor
         DownloadToolStripMenuItem.Enabled = False
 
 
         downloadForm = New frmDownload
         downloadForm.MdiParent = Me
+        downloadForm.Cursor = Cursors.WaitCursor
 
         Dim URL As String = FindURL("SouthwestPacific")
         Try
@@ -1278,12 +1278,12 @@ Public Class MDIparent
     Private Sub USAToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles USAToolStripMenuItem.Click
 
 
-        downloadForm.Cursor = Cursors.WaitCursor
         DownloadToolStripMenuItem.Enabled = False
 
 
         downloadForm = New frmDownload
         downloadForm.MdiParent = Me
+        downloadForm.Cursor = Cursors.WaitCursor
 
         Dim URL As String = FindURL("USA")
         Try
@@ -1306,12 +1306,12 @@ Public Class MDIparent
     Private Sub CanadaToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CanadaToolStripMenuItem.Click
 
 
-        downloadForm.Cursor = Cursors.WaitCursor
         DownloadToolStripMenuItem.Enabled = False
 
 
         downloadForm = New frmDownload
         downloadForm.MdiParent = Me
+        downloadForm.Cursor = Cursors.WaitCursor
 
         Dim URL As String = FindURL("Canada")
 
