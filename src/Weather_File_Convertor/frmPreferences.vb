@@ -43,7 +43,7 @@ Public Class frmPreferences
         Dim strPreferencesTextContents As String
 
         ' The file is read and rewritten only after the user answers Yes.
-        If MsgBox("Are you sure", MsgBoxStyle.YesNo Or MsgBoxStyle.Critical Or MsgBoxStyle.Question, vbNullString) = vbYes Then
+        If MsgBox("Are you sure", MsgBoxStyle.YesNo Or MsgBoxStyle.Question, vbNullString) = vbYes Then
             ' The preferences file must already exist, since File.OpenText throws
             ' FileNotFoundException otherwise. It must also hold at least as many lines as the
             ' highest region index used, or the assignment below throws IndexOutOfRangeException.
@@ -88,7 +88,7 @@ Public Class frmPreferences
         Dim arrPreferencesTextContents() As String
         Dim strPreferencesTextContents As String
 
-        If MsgBox("Are you sure", MsgBoxStyle.YesNo Or MsgBoxStyle.Critical Or MsgBoxStyle.Question, vbNullString) = vbYes Then
+        If MsgBox("Are you sure", MsgBoxStyle.YesNo Or MsgBoxStyle.Question, vbNullString) = vbYes Then
             Dim objStreamReader As StreamReader = File.OpenText(strPreferencesFile)
 
             strPreferencesTextContents = objStreamReader.ReadToEnd
@@ -118,7 +118,7 @@ Public Class frmPreferences
         Dim arrPreferencesTextContents() As String
         Dim strPreferencesTextContents As String
 
-        If MsgBox("Are you sure", MsgBoxStyle.YesNo Or MsgBoxStyle.Critical Or MsgBoxStyle.Question, vbNullString) = vbYes Then
+        If MsgBox("Are you sure", MsgBoxStyle.YesNo Or MsgBoxStyle.Question, vbNullString) = vbYes Then
             Dim objStreamReader As StreamReader = File.OpenText(strPreferencesFile)
 
             strPreferencesTextContents = objStreamReader.ReadToEnd
@@ -148,7 +148,7 @@ Public Class frmPreferences
         Dim arrPreferencesTextContents() As String
         Dim strPreferencesTextContents As String
 
-        If MsgBox("Are you sure", MsgBoxStyle.YesNo Or MsgBoxStyle.Critical Or MsgBoxStyle.Question, vbNullString) = vbYes Then
+        If MsgBox("Are you sure", MsgBoxStyle.YesNo Or MsgBoxStyle.Question, vbNullString) = vbYes Then
             Dim objStreamReader As StreamReader = File.OpenText(strPreferencesFile)
 
             strPreferencesTextContents = objStreamReader.ReadToEnd
@@ -178,7 +178,7 @@ Public Class frmPreferences
         Dim arrPreferencesTextContents() As String
         Dim strPreferencesTextContents As String
 
-        If MsgBox("Are you sure", MsgBoxStyle.YesNo Or MsgBoxStyle.Critical Or MsgBoxStyle.Question, vbNullString) = vbYes Then
+        If MsgBox("Are you sure", MsgBoxStyle.YesNo Or MsgBoxStyle.Question, vbNullString) = vbYes Then
             Dim objStreamReader As StreamReader = File.OpenText(strPreferencesFile)
 
             strPreferencesTextContents = objStreamReader.ReadToEnd
@@ -208,7 +208,7 @@ Public Class frmPreferences
         Dim arrPreferencesTextContents() As String
         Dim strPreferencesTextContents As String
 
-        If MsgBox("Are you sure", MsgBoxStyle.YesNo Or MsgBoxStyle.Critical Or MsgBoxStyle.Question, vbNullString) = vbYes Then
+        If MsgBox("Are you sure", MsgBoxStyle.YesNo Or MsgBoxStyle.Question, vbNullString) = vbYes Then
             Dim objStreamReader As StreamReader = File.OpenText(strPreferencesFile)
 
             strPreferencesTextContents = objStreamReader.ReadToEnd
@@ -238,7 +238,7 @@ Public Class frmPreferences
         Dim arrPreferencesTextContents() As String
         Dim strPreferencesTextContents As String
 
-        If MsgBox("Are you sure", MsgBoxStyle.YesNo Or MsgBoxStyle.Critical Or MsgBoxStyle.Question, vbNullString) = vbYes Then
+        If MsgBox("Are you sure", MsgBoxStyle.YesNo Or MsgBoxStyle.Question, vbNullString) = vbYes Then
             Dim objStreamReader As StreamReader = File.OpenText(strPreferencesFile)
 
             strPreferencesTextContents = objStreamReader.ReadToEnd
@@ -268,7 +268,7 @@ Public Class frmPreferences
         Dim arrPreferencesTextContents() As String
         Dim strPreferencesTextContents As String
 
-        If MsgBox("Are you sure", MsgBoxStyle.YesNo Or MsgBoxStyle.Critical Or MsgBoxStyle.Question, vbNullString) = vbYes Then
+        If MsgBox("Are you sure", MsgBoxStyle.YesNo Or MsgBoxStyle.Question, vbNullString) = vbYes Then
             Dim objStreamReader As StreamReader = File.OpenText(strPreferencesFile)
 
             strPreferencesTextContents = objStreamReader.ReadToEnd
@@ -298,7 +298,7 @@ Public Class frmPreferences
         Dim arrPreferencesTextContents() As String
         Dim strPreferencesTextContents As String
 
-        If MsgBox("Are you sure", MsgBoxStyle.YesNo Or MsgBoxStyle.Critical Or MsgBoxStyle.Question, vbNullString) = vbYes Then
+        If MsgBox("Are you sure", MsgBoxStyle.YesNo Or MsgBoxStyle.Question, vbNullString) = vbYes Then
             Dim objStreamReader As StreamReader = File.OpenText(strPreferencesFile)
 
             strPreferencesTextContents = objStreamReader.ReadToEnd
