@@ -1379,7 +1379,7 @@ Public Class MDIparent
 
         ' Lines are split on CRLF, which the writers of this file set as NewLine. A
         ' file with fewer than nine lines makes the index for the later regions out of range.
-        strArray = Split(strFileContent, Chr(13) & Chr(10), -1, CompareMethod.Binary)
+        strArray = Split(strFileContent, vbCrLf, -1, CompareMethod.Binary)
 
         Select Case Region
             Case "Africa"

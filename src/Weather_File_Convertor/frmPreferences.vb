@@ -58,7 +58,7 @@ Public Class frmPreferences
             ' Lines are split only on CRLF, the line ending that the writers of this file set.
             ' A file saved with bare LF comes back as one element, so the region index below would
             ' not find its line.
-            arrPreferencesTextContents = Split(strPreferencesTextContents, Chr(13) & Chr(10))
+            arrPreferencesTextContents = Split(strPreferencesTextContents, vbCrLf)
 
             arrPreferencesTextContents(0) = txtAfricaWA.Text
 
@@ -95,7 +95,7 @@ Public Class frmPreferences
             objStreamReader.Close()
             objStreamReader.Dispose()
 
-            arrPreferencesTextContents = Split(strPreferencesTextContents, Chr(13) & Chr(10))
+            arrPreferencesTextContents = Split(strPreferencesTextContents, vbCrLf)
 
             arrPreferencesTextContents(1) = txtAsiaWA.Text
 
@@ -125,7 +125,7 @@ Public Class frmPreferences
             objStreamReader.Close()
             objStreamReader.Dispose()
 
-            arrPreferencesTextContents = Split(strPreferencesTextContents, Chr(13) & Chr(10))
+            arrPreferencesTextContents = Split(strPreferencesTextContents, vbCrLf)
 
             arrPreferencesTextContents(2) = txtSouthAmericaWA.Text
 
@@ -155,7 +155,7 @@ Public Class frmPreferences
             objStreamReader.Close()
             objStreamReader.Dispose()
 
-            arrPreferencesTextContents = Split(strPreferencesTextContents, Chr(13) & Chr(10))
+            arrPreferencesTextContents = Split(strPreferencesTextContents, vbCrLf)
 
             arrPreferencesTextContents(3) = txtUSAWA.Text
 
@@ -185,7 +185,7 @@ Public Class frmPreferences
             objStreamReader.Close()
             objStreamReader.Dispose()
 
-            arrPreferencesTextContents = Split(strPreferencesTextContents, Chr(13) & Chr(10))
+            arrPreferencesTextContents = Split(strPreferencesTextContents, vbCrLf)
 
             arrPreferencesTextContents(4) = txtCaliforniaClimateZonesWA.Text
 
@@ -215,7 +215,7 @@ Public Class frmPreferences
             objStreamReader.Close()
             objStreamReader.Dispose()
 
-            arrPreferencesTextContents = Split(strPreferencesTextContents, Chr(13) & Chr(10))
+            arrPreferencesTextContents = Split(strPreferencesTextContents, vbCrLf)
 
             arrPreferencesTextContents(5) = txtCanadaWA.Text
 
@@ -245,7 +245,7 @@ Public Class frmPreferences
             objStreamReader.Close()
             objStreamReader.Dispose()
 
-            arrPreferencesTextContents = Split(strPreferencesTextContents, Chr(13) & Chr(10))
+            arrPreferencesTextContents = Split(strPreferencesTextContents, vbCrLf)
 
             arrPreferencesTextContents(6) = txtCentralAmericaWA.Text
 
@@ -275,7 +275,7 @@ Public Class frmPreferences
             objStreamReader.Close()
             objStreamReader.Dispose()
 
-            arrPreferencesTextContents = Split(strPreferencesTextContents, Chr(13) & Chr(10))
+            arrPreferencesTextContents = Split(strPreferencesTextContents, vbCrLf)
 
             arrPreferencesTextContents(7) = txtSouthwestPacificWA.Text
 
@@ -305,7 +305,7 @@ Public Class frmPreferences
             objStreamReader.Close()
             objStreamReader.Dispose()
 
-            arrPreferencesTextContents = Split(strPreferencesTextContents, Chr(13) & Chr(10))
+            arrPreferencesTextContents = Split(strPreferencesTextContents, vbCrLf)
 
             arrPreferencesTextContents(8) = txtEuropeWA.Text
 
