@@ -1011,17 +1011,17 @@ Public Class MDIparent
     ''' thread, each page once a crawl. Returns "Done", which reaches Done through
     ''' DoneExtractLinksArgs.Total.
     ''' </summary>
-    Public Function ExtractLinks(ByVal iterations As String) As String
+    Public Function ExtractLinks(ByVal URL As String) As String
 
         Dim strDone As String = "Done"
         Dim t As Thread = Thread.CurrentThread
         Dim client As New WebClient()
         Dim content As String = ""
-        crawledPages.Add(iterations)
+        crawledPages.Add(URL)
         Try
             ' If the download fails, content stays empty, the regex finds nothing, and the
             ' function still returns "Done".
-            content = client.DownloadString(iterations)
+            content = client.DownloadString(URL)
         Catch ex As Exception
             MsgBox(ex.Message, , "ex")
         End Try
@@ -1071,7 +1071,7 @@ Public Class MDIparent
 
 
                 ElseIf RawLink.StartsWith("http://") = False And RawLink.StartsWith("https://") = False Then
-                    Dim link As String = MapUrl(iterations, RawLink)
+                    Dim link As String = MapUrl(URL, RawLink)
 
 
                     ' Anchors whose text begins with an image tag are ignored.
