@@ -27,7 +27,7 @@ Public Class MDIparent
     Public Delegate Function StartExtractLinksDelegate(ByVal URL As String) As String
     Dim infilename As String
     Dim threadCount As Integer
-    Dim appDir As String
+    Dim tempMetFile As String
     ' The pages that ExtractLinks has fetched in this crawl; Done empties it.
     Dim crawledPages As New List(Of String)
 
@@ -851,9 +851,9 @@ Public Class MDIparent
         Dim lineCount As Integer = 0
 
         ' Output always goes to temp1.met in the program folder and is overwritten on every run.
-        ' RunWorkerCompleted reopens it through appDir.
-        appDir = System.Windows.Forms.Application.StartupPath + "\" + "temp1.met"
-        Dim outputWriter As StreamWriter = File.CreateText(appDir)
+        ' RunWorkerCompleted reopens it through tempMetFile.
+        tempMetFile = System.Windows.Forms.Application.StartupPath + "\" + "temp1.met"
+        Dim outputWriter As StreamWriter = File.CreateText(tempMetFile)
 
 
         lineCount = txt.Lines.Length
@@ -987,9 +987,7 @@ Public Class MDIparent
         Dim frm As New System.Windows.Forms.Form
         frm.Controls.Add(txt)
 
-        Dim FileNameAndPaths As String = appDir
-
-        Dim inputReader As StreamReader = New StreamReader(FileNameAndPaths)
+        Dim inputReader As StreamReader = New StreamReader(tempMetFile)
         Dim inputString As String
         inputString = inputReader.ReadToEnd()
 
@@ -997,7 +995,7 @@ Public Class MDIparent
         inputReader.Close()
         inputReader.Dispose()
 
-        frm.Text = FileNameAndPaths
+        frm.Text = tempMetFile
         frm.MdiParent = Me
         frm.Show()
 
@@ -1508,13 +1506,11 @@ Public Class MDIparent
     ''' </summary>
     Private Sub Convert_EPW(ByVal epw_infilename As String)
 
-        Dim FileNameAndPaths2 As String = appDir
-        FileNameAndPaths2 = epw_infilename.Substring(0, epw_infilename.Length - 4) & ".met"
-        Dim outputWriter As StreamWriter = File.CreateText(FileNameAndPaths2)
+        Dim FileNameAndPaths As String = epw_infilename.Substring(0, epw_infilename.Length - 4) & ".met"
+        Dim outputWriter As StreamWriter = File.CreateText(FileNameAndPaths)
 
 
         Dim timeCount As Integer = -1
-        Dim inputReader As StreamReader = New StreamReader(epw_infilename)
 
         Dim epwfileArray() As String
         epwfileArray = System.IO.File.ReadAllLines(epw_infilename)
@@ -1589,8 +1585,6 @@ Public Class MDIparent
         outputWriter.Close()
         outputWriter.Dispose()
 
-        inputReader.Close()
-        inputReader.Dispose()
         tspbWC.Value = 0
         SetLabelText_ThreadSafe(tsslWC, FormatPercent(0))
         Dim txt As New System.Windows.Forms.RichTextBox
@@ -1605,15 +1599,13 @@ Public Class MDIparent
         Dim frm As New System.Windows.Forms.Form
         frm.Controls.Add(txt)
 
-        Dim FileNameAndPaths As String = FileNameAndPaths2
+        Dim inputReader As StreamReader = New StreamReader(FileNameAndPaths)
+        Dim inputString As String
+        inputString = inputReader.ReadToEnd()
 
-        Dim inputReader2 As StreamReader = New StreamReader(FileNameAndPaths)
-        Dim inputString2 As String
-        inputString2 = inputReader2.ReadToEnd()
-
-        txt.Text = inputString2
-        inputReader2.Close()
-        inputReader2.Dispose()
+        txt.Text = inputString
+        inputReader.Close()
+        inputReader.Dispose()
 
         frm.Text = FileNameAndPaths
         frm.MdiParent = Me
