@@ -496,7 +496,7 @@ Public Class MDIparent
         Dim bs As New BindingSource
         Dim ds As New DataSet("datasetWC")
         Dim HasTimeColumn As Boolean
-        Dim TimeColumn As New DataTable("tableWC")
+        Dim dt As New DataTable("tableWC")
         Dim iStart As Integer
         Dim dcTime, dcAirTemp, dcDewPoint, dcGroundTemp, dcRH, dcWindSpeed, dcWindDire As DataColumn
         Dim dcTotalSolar, dcDiffuseSolar, dcDirectNormal, dcCloudCover As DataColumn
@@ -542,7 +542,7 @@ Public Class MDIparent
             dcDirectNormal = New DataColumn("htbDirectNormal", GetType(String))
             dcCloudCover = New DataColumn("htbCloudCover", GetType(String))
 
-            With TimeColumn.Columns
+            With dt.Columns
                 .Add(dcTime)
                 .Add(dcAirTemp)
                 .Add(dcDewPoint)
@@ -596,46 +596,46 @@ Public Class MDIparent
 
             ' Columns must be added in EPW field order, because cells are filled by field position
             ' j.
-            With TimeColumn.Columns
-                TimeColumn.Columns.Add(dcYear)
-                TimeColumn.Columns.Add(dcmonth)
-                TimeColumn.Columns.Add(dcDay)
-                TimeColumn.Columns.Add(dchour)
-                TimeColumn.Columns.Add(dcmin)
-                TimeColumn.Columns.Add(dcDataFlag)
-                TimeColumn.Columns.Add(dcDryBulb)
-                TimeColumn.Columns.Add(dcEpwDewPoint)
-                TimeColumn.Columns.Add(dcEpwRH)
-                TimeColumn.Columns.Add(dcAtmosPress)
-                TimeColumn.Columns.Add(dcExtraHorRadiation)
-                TimeColumn.Columns.Add(dcExtraDirNormal)
-                TimeColumn.Columns.Add(dcHorizIR)
-                TimeColumn.Columns.Add(dcGlobHorizRad)
-                TimeColumn.Columns.Add(dcDirectNormRad)
-                TimeColumn.Columns.Add(dcDiffuseHorizRad)
-                TimeColumn.Columns.Add(dcGlobhorizIll)
-                TimeColumn.Columns.Add(dcDirectNormIll)
-                TimeColumn.Columns.Add(dcDiffuseHorizIll)
-                TimeColumn.Columns.Add(dczenithlum)
-                TimeColumn.Columns.Add(dcEpwWindDir)
-                TimeColumn.Columns.Add(dcEpwWindSpeed)
-                TimeColumn.Columns.Add(DCtotalSkyCover)
-                TimeColumn.Columns.Add(dcOpaqueSkyCover)
-                TimeColumn.Columns.Add(dcVisibility)
-                TimeColumn.Columns.Add(dcCeilHeight)
-                TimeColumn.Columns.Add(dcPresentWeatherObs)
-                TimeColumn.Columns.Add(dcPresentWeatherCode)
-                TimeColumn.Columns.Add(dcPrecipWater)
-                TimeColumn.Columns.Add(dcAerosolOD)
-                TimeColumn.Columns.Add(dcSnowDepth)
-                TimeColumn.Columns.Add(dcDaysSinceSnowfall)
+            With dt.Columns
+                dt.Columns.Add(dcYear)
+                dt.Columns.Add(dcmonth)
+                dt.Columns.Add(dcDay)
+                dt.Columns.Add(dchour)
+                dt.Columns.Add(dcmin)
+                dt.Columns.Add(dcDataFlag)
+                dt.Columns.Add(dcDryBulb)
+                dt.Columns.Add(dcEpwDewPoint)
+                dt.Columns.Add(dcEpwRH)
+                dt.Columns.Add(dcAtmosPress)
+                dt.Columns.Add(dcExtraHorRadiation)
+                dt.Columns.Add(dcExtraDirNormal)
+                dt.Columns.Add(dcHorizIR)
+                dt.Columns.Add(dcGlobHorizRad)
+                dt.Columns.Add(dcDirectNormRad)
+                dt.Columns.Add(dcDiffuseHorizRad)
+                dt.Columns.Add(dcGlobhorizIll)
+                dt.Columns.Add(dcDirectNormIll)
+                dt.Columns.Add(dcDiffuseHorizIll)
+                dt.Columns.Add(dczenithlum)
+                dt.Columns.Add(dcEpwWindDir)
+                dt.Columns.Add(dcEpwWindSpeed)
+                dt.Columns.Add(DCtotalSkyCover)
+                dt.Columns.Add(dcOpaqueSkyCover)
+                dt.Columns.Add(dcVisibility)
+                dt.Columns.Add(dcCeilHeight)
+                dt.Columns.Add(dcPresentWeatherObs)
+                dt.Columns.Add(dcPresentWeatherCode)
+                dt.Columns.Add(dcPrecipWater)
+                dt.Columns.Add(dcAerosolOD)
+                dt.Columns.Add(dcSnowDepth)
+                dt.Columns.Add(dcDaysSinceSnowfall)
 
             End With
 
         End If
 
-        ds.Tables.Add(TimeColumn)
-        bs.DataSource = TimeColumn
+        ds.Tables.Add(dt)
+        bs.DataSource = dt
         dg.DataSource = bs
 
         Dim rtbLines As Integer
@@ -658,10 +658,9 @@ Public Class MDIparent
                     lineString = rtb.Lines(i)
 
                     lineArray = Split(lineString, ",", , CompareMethod.Binary)
-                    TimeColumn.Rows.Add(TimeColumn.NewRow)
+                    dt.Rows.Add(dt.NewRow)
                     For j = 0 To lineArray.Length - 4
-                        Dim newString As String = lineArray(j)
-                        TimeColumn.Rows(i - 8)(j) = newString
+                        dt.Rows(i - iStart)(j) = lineArray(j)
                     Next
                 Next i
 
@@ -673,10 +672,9 @@ Public Class MDIparent
 
                     lineArray = Split(lineString, ",", , CompareMethod.Binary)
 
-                    TimeColumn.Rows.Add(TimeColumn.NewRow)
+                    dt.Rows.Add(dt.NewRow)
                     For j = 0 To lineArray.Length - 1
-                        Dim newString As String = lineArray(j)
-                        TimeColumn.Rows(i)(j) = newString
+                        dt.Rows(i)(j) = lineArray(j)
                     Next
 
                 Next i
