@@ -1359,7 +1359,6 @@ Public Class MDIparent
     Function FindURL(ByVal Region As String) As String
 
         Dim strFileContent As String
-        Dim strLine_Africa, strLine_Asia, strLine_California, strLine_Canada, strLine_CentralAmerica, strLine_Europe, strLine_SouthAmerica, strLine_SouthwestPacific, strLine_USA As String
         Dim strArray() As String
         If Not File.Exists(strPreferencesFile) Then
             Dim frmPre As frmPreferences = New frmPreferences
@@ -1379,63 +1378,42 @@ Public Class MDIparent
 
         Select Case Region
             Case "Africa"
-                strLine_Africa = strArray(0)
-
-                Return strLine_Africa
+                Return strArray(0)
 
             Case "Asia"
-                strLine_Asia = strArray(1)
-
-                Return strLine_Asia
+                Return strArray(1)
 
             Case "SouthAmerica"
-                strLine_SouthAmerica = strArray(2)
-
-                Return strLine_SouthAmerica
+                Return strArray(2)
 
             Case "USA"
-                strLine_USA = strArray(3)
-
-                Return strLine_USA
+                Return strArray(3)
 
 
             Case "CaliforniaClimateZones"
 
-                strLine_California = strArray(4)
-
-                Return strLine_California
+                Return strArray(4)
 
             Case "Canada"
-                strLine_Canada = strArray(5)
-
-
-                Return strLine_Canada
+                Return strArray(5)
 
 
             Case "CentralAmerica"
 
-                strLine_CentralAmerica = strArray(6)
-
-
-                Return strLine_CentralAmerica
+                Return strArray(6)
 
             Case "SouthwestPacific"
 
-                strLine_SouthwestPacific = strArray(7)
-
-
-                Return strLine_SouthwestPacific
+                Return strArray(7)
 
             Case "Europe"
 
-                strLine_Europe = strArray(8)
-                Return strLine_Europe
+                Return strArray(8)
 
             ' Any other region name falls back to the Europe line.
             Case Else
 
-                strLine_Europe = strArray(8)
-                Return strLine_Europe
+                Return strArray(8)
 
         End Select
     End Function
