@@ -1425,16 +1425,13 @@ Public Class MDIparent
         frmPre.MdiParent = Me
         Dim sr As StreamReader
         Dim outputWriter As StreamWriter
-        Dim prefsFile As String
-        Dim FileExist As String
-        ' This must be the same path as strPreferencesFile, or FindURL reads a different file.
-        prefsFile = System.Windows.Forms.Application.UserAppDataPath + "\Preferences.txt"
+        Dim FileExist As Boolean
 
-        FileExist = System.IO.File.Exists(prefsFile)
+        FileExist = System.IO.File.Exists(strPreferencesFile)
         ' An existing file is read line by line in region order. A missing one is created from
         ' frmPreferences' default addresses, so FindURL can open it afterwards.
         If FileExist Then
-            sr = System.IO.File.OpenText(prefsFile)
+            sr = System.IO.File.OpenText(strPreferencesFile)
             frmPre.txtAfricaWA.Text = sr.ReadLine
             frmPre.txtAsiaWA.Text = sr.ReadLine
             frmPre.txtSouthAmericaWA.Text = sr.ReadLine
@@ -1447,7 +1444,7 @@ Public Class MDIparent
 
             sr.Close()
         Else
-            outputWriter = New StreamWriter(prefsFile)
+            outputWriter = New StreamWriter(strPreferencesFile)
             outputWriter.NewLine = vbCrLf
             outputWriter.WriteLine(frmPre.strAfricaWA)
             frmPre.txtAfricaWA.Text = frmPre.strAfricaWA
