@@ -36,7 +36,7 @@ Public Class MDIparent
     ''' StartDelegate, exposed as Total.
     ''' </summary>
     Private Class DoneExtractLinksArgs
-        Inherits ExtractLinksClass
+        Inherits EventArgs
         Private m_threadName As String
         Private m_status As String
         Public Sub New(ByVal threadName As String, ByVal Status As String)
