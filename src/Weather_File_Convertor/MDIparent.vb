@@ -719,7 +719,7 @@ Public Class MDIparent
 
     End Sub
 
-    Private Sub DToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DownloadToolStripMenuItem.Click
+    Private Sub DownloadToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DownloadToolStripMenuItem.Click
 
     End Sub
     Private Sub DownloadToolStripButton1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
