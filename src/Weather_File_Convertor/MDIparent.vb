@@ -782,15 +782,15 @@ Public Class MDIparent
         Catch ex As Exception
         End Try
 
-        Dim ext2 As ExtractLinksClass = New ExtractLinksClass()
-        ext2.URL = URL
-        ext2.StartDelegate = AddressOf ExtractLinks
-        Dim extractThread As New Thread(AddressOf ext2.StartExtracting)
+        Dim ext As ExtractLinksClass = New ExtractLinksClass()
+        ext.URL = URL
+        ext.StartDelegate = AddressOf ExtractLinks
+        Dim extractThread As New Thread(AddressOf ext.StartExtracting)
         threadCount += 1
         extractThread.Name = "Thread " & threadCount.ToString
         extractThread.IsBackground = True
 
-        AddHandler ext2.DoneExtracting, AddressOf Done
+        AddHandler ext.DoneExtracting, AddressOf Done
 
         downloadForm.Show()
         extractThread.Start()
@@ -810,15 +810,15 @@ Public Class MDIparent
         Try
         Catch ex As Exception
         End Try
-        Dim ext3 As ExtractLinksClass = New ExtractLinksClass()
-        ext3.URL = URL
-        ext3.StartDelegate = AddressOf ExtractLinks
-        Dim extractThread As New Thread(AddressOf ext3.StartExtracting)
+        Dim ext As ExtractLinksClass = New ExtractLinksClass()
+        ext.URL = URL
+        ext.StartDelegate = AddressOf ExtractLinks
+        Dim extractThread As New Thread(AddressOf ext.StartExtracting)
         threadCount += 1
         extractThread.Name = "Thread " & threadCount.ToString
         extractThread.IsBackground = True
 
-        AddHandler ext3.DoneExtracting, AddressOf Done
+        AddHandler ext.DoneExtracting, AddressOf Done
 
         downloadForm.Show()
         extractThread.Start()
@@ -1176,15 +1176,15 @@ Public Class MDIparent
         Catch ex As Exception
         End Try
 
-        Dim ext2 As ExtractLinksClass = New ExtractLinksClass()
-        ext2.URL = URL
-        ext2.StartDelegate = AddressOf ExtractLinks
-        Dim extractThread As New Thread(AddressOf ext2.StartExtracting)
+        Dim ext As ExtractLinksClass = New ExtractLinksClass()
+        ext.URL = URL
+        ext.StartDelegate = AddressOf ExtractLinks
+        Dim extractThread As New Thread(AddressOf ext.StartExtracting)
         threadCount += 1
         extractThread.Name = "Thread " & threadCount.ToString
         extractThread.IsBackground = True
 
-        AddHandler ext2.DoneExtracting, AddressOf Done
+        AddHandler ext.DoneExtracting, AddressOf Done
 
         downloadForm.Show()
         extractThread.Start()
@@ -1204,15 +1204,15 @@ Public Class MDIparent
         Catch ex As Exception
         End Try
 
-        Dim ext3 As ExtractLinksClass = New ExtractLinksClass()
-        ext3.URL = URL
-        ext3.StartDelegate = AddressOf ExtractLinks
-        Dim extractThread As New Thread(AddressOf ext3.StartExtracting)
+        Dim ext As ExtractLinksClass = New ExtractLinksClass()
+        ext.URL = URL
+        ext.StartDelegate = AddressOf ExtractLinks
+        Dim extractThread As New Thread(AddressOf ext.StartExtracting)
         threadCount += 1
         extractThread.Name = "Thread " & threadCount.ToString
         extractThread.IsBackground = True
 
-        AddHandler ext3.DoneExtracting, AddressOf Done
+        AddHandler ext.DoneExtracting, AddressOf Done
         downloadForm.Show()
         extractThread.Start()
     End Sub
@@ -1230,15 +1230,15 @@ Public Class MDIparent
         Try
         Catch ex As Exception
         End Try
-        Dim ext4 As ExtractLinksClass = New ExtractLinksClass()
-        ext4.URL = URL
-        ext4.StartDelegate = AddressOf ExtractLinks
-        Dim extractThread As New Thread(AddressOf ext4.StartExtracting)
+        Dim ext As ExtractLinksClass = New ExtractLinksClass()
+        ext.URL = URL
+        ext.StartDelegate = AddressOf ExtractLinks
+        Dim extractThread As New Thread(AddressOf ext.StartExtracting)
         threadCount += 1
         extractThread.Name = "Thread " & threadCount.ToString
         extractThread.IsBackground = True
 
-        AddHandler ext4.DoneExtracting, AddressOf Done
+        AddHandler ext.DoneExtracting, AddressOf Done
         downloadForm.Show()
         extractThread.Start()
     End Sub
@@ -1257,15 +1257,15 @@ Public Class MDIparent
         Catch ex As Exception
         End Try
 
-        Dim ext5 As ExtractLinksClass = New ExtractLinksClass()
-        ext5.URL = URL
-        ext5.StartDelegate = AddressOf ExtractLinks
-        Dim extractThread As New Thread(AddressOf ext5.StartExtracting)
+        Dim ext As ExtractLinksClass = New ExtractLinksClass()
+        ext.URL = URL
+        ext.StartDelegate = AddressOf ExtractLinks
+        Dim extractThread As New Thread(AddressOf ext.StartExtracting)
         threadCount += 1
         extractThread.Name = "Thread " & threadCount.ToString
         extractThread.IsBackground = True
 
-        AddHandler ext5.DoneExtracting, AddressOf Done
+        AddHandler ext.DoneExtracting, AddressOf Done
 
         downloadForm.Show()
         extractThread.Start()
@@ -1286,14 +1286,14 @@ Public Class MDIparent
         Catch ex As Exception
         End Try
 
-        Dim ext6 As ExtractLinksClass = New ExtractLinksClass()
-        ext6.URL = URL
-        ext6.StartDelegate = AddressOf ExtractLinks
-        Dim extractThread As New Thread(AddressOf ext6.StartExtracting)
+        Dim ext As ExtractLinksClass = New ExtractLinksClass()
+        ext.URL = URL
+        ext.StartDelegate = AddressOf ExtractLinks
+        Dim extractThread As New Thread(AddressOf ext.StartExtracting)
         threadCount += 1
         extractThread.Name = "Thread " & threadCount.ToString
         extractThread.IsBackground = True
-        AddHandler ext6.DoneExtracting, AddressOf Done
+        AddHandler ext.DoneExtracting, AddressOf Done
 
         downloadForm.Show()
         extractThread.Start()
@@ -1315,14 +1315,14 @@ Public Class MDIparent
         Catch ex As Exception
         End Try
 
-        Dim ext7 As ExtractLinksClass = New ExtractLinksClass()
-        ext7.URL = URL
-        ext7.StartDelegate = AddressOf ExtractLinks
-        Dim extractThread As New Thread(AddressOf ext7.StartExtracting)
+        Dim ext As ExtractLinksClass = New ExtractLinksClass()
+        ext.URL = URL
+        ext.StartDelegate = AddressOf ExtractLinks
+        Dim extractThread As New Thread(AddressOf ext.StartExtracting)
         threadCount += 1
         extractThread.Name = "Thread " & threadCount.ToString
         extractThread.IsBackground = True
-        AddHandler ext7.DoneExtracting, AddressOf Done
+        AddHandler ext.DoneExtracting, AddressOf Done
         downloadForm.Show()
         extractThread.Start()
 
