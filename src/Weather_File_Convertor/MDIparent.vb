@@ -898,11 +898,11 @@ Public Class MDIparent
             ' This builds the same time code as Convert_EPW: hour minus one, then day, then
             ' month-start counter. For example, hour 24 of day 31 in the first month gives
             ' "23310".
-            Dim monthDay As String = Val(lineArray(3)) - 1 & lineArray(2) & timeCount
+            Dim timeCode As String = Val(lineArray(3)) - 1 & lineArray(2) & timeCount
 
             ' The field choice and order here must stay identical to Convert_EPW, which writes the
             ' same columns.
-            outputWriter.Write(monthDay)
+            outputWriter.Write(timeCode)
             outputWriter.Write(",")
             outputWriter.Write(lineArray(6))
             outputWriter.Write(",")
@@ -1513,14 +1513,14 @@ Public Class MDIparent
             ' of month, and the month-start counter. For example, hour 1 of January 1 gives "0" &
             ' "1" & "0" = "010", and hour 14 of day 5 after the second month start gives "13" &
             ' "5" & "1" = "1351".
-            Dim monthDay As String = Val(lineArray(3)) - 1 & lineArray(2) & timeCount
+            Dim timeCode As String = Val(lineArray(3)) - 1 & lineArray(2) & timeCount
 
             ' Output order is time code, dry bulb (6), dew point (7), an empty ground temperature,
             ' relative humidity (8), wind speed (21), wind direction (20), global horizontal (13),
             ' diffuse horizontal (15) and direct normal (14) radiation, then cloud cover. The
             ' field numbers follow the epw column order in GridToolStripButton1_Click, and the
             ' sequence matches the htb columns there.
-            outputWriter.Write(monthDay)
+            outputWriter.Write(timeCode)
             outputWriter.Write(",")
             outputWriter.Write(lineArray(6))
             outputWriter.Write(",")
