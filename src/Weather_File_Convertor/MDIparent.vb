@@ -25,7 +25,6 @@ Public Class MDIparent
 
     End Sub
     Public Delegate Function StartExtractLinksDelegate(ByVal URL As String) As String
-    Dim infilename As String
     Dim threadCount As Integer
     Dim tempMetFile As String
     ' The pages that ExtractLinks has fetched in this crawl; Done empties it.
@@ -120,7 +119,6 @@ Public Class MDIparent
                 Dim frm As New System.Windows.Forms.Form
                 frm.Controls.Add(txt)
                 FileNameAndPaths = ofdWC.FileName
-                infilename = FileNameAndPaths
 
                 Dim inputReader As StreamReader = New StreamReader(FileNameAndPaths)
                 Dim inputString As String
@@ -140,8 +138,8 @@ Public Class MDIparent
 
 
                 ' Unlike the Grid and Convert buttons, this extension test ignores case.
-                If Path.GetExtension(infilename).ToLower() = ".epw" Then
-                    Convert_EPW(infilename)
+                If Path.GetExtension(FileNameAndPaths).ToLower() = ".epw" Then
+                    Convert_EPW(FileNameAndPaths)
                 End If
 
             End If
